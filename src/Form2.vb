@@ -1,0 +1,42 @@
+Imports System.Net.Mail
+
+Public Class Form2
+    Private Sub Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Try
+            Dim server = New SmtpClient
+            Dim message = New MailMessage
+            ' Must come before Credentials: setting it afterwards, even to False, replaces them
+            ' and the login is lost.
+            server.UseDefaultCredentials = False
+            server.Credentials = New System.Net.NetworkCredential("SMTP_USERNAME", "SMTP_PASSWORD")
+            ' SmtpClient only supports STARTTLS, so EnableSsl needs port 587, not 465.
+            server.Port = 587
+            server.EnableSsl = True
+            server.Host = "smtp.gmail.com"
+
+            message = New MailMessage
+            message.From = New MailAddress("mittente@posta.example")
+            message.To.Add("supporto@domande.example")
+            message.Subject = "Domanda di" + TextBox1.Text + " - " + TextBox2.Text
+            message.IsBodyHtml = False
+            message.Body = "<html><body>Domanda di:" + TextBox1.Text + "<br>e-mail:" + TextBox2.Text + "<br>codice cliccatore:" + TextBox3.Text + "<br>messaggio:<br>" + RichTextBox1.Text + "<html><body>"
+            server.Send(message)
+            MsgBox("Grazie oer averci inviato la domanda ti risponderemo il prima possibile.")
+
+        Catch ex As Exception
+            ' Any failure, from the addresses to the send, lands here and skips the thank-you.
+            MsgBox(ex.ToString)
+        End Try
+        Dim Primo As New Form2
+        Primo.Close()
+
+    End Sub
+
+    Private Sub RichTextBox1_TextChanged(sender As Object, e As EventArgs) Handles RichTextBox1.TextChanged
+
+    End Sub
+End Class
