@@ -14,9 +14,9 @@ Public Class Form2
             server.UseDefaultCredentials = False
             server.Credentials = New System.Net.NetworkCredential("SMTP_USERNAME", "SMTP_PASSWORD")
             ' SmtpClient only supports STARTTLS, so EnableSsl needs port 587, not 465.
-            server.Port = 587
+            server.Port = If(Environment.GetEnvironmentVariable("SMTP_PORT"), 587)
             server.EnableSsl = True
-            server.Host = "smtp.gmail.com"
+            server.Host = If(Environment.GetEnvironmentVariable("SMTP_HOST"), "smtp.gmail.com")
 
             message = New MailMessage
             message.From = New MailAddress("mittente@posta.example")
