@@ -1,9 +1,8 @@
 """Stand-in for the mail service that Form2 sends its questions through (smtp.gmail.com).
 
-A small SMTP server on 127.0.0.1 (port SMTP_PORT, 2525 if unset): STARTTLS with a self-signed
-certificate for localhost made at start and trusted by Mono through cert-sync, AUTH LOGIN or PLAIN
-as SMTP_USERNAME / SMTP_PASSWORD, and every message it accepts stored as one .eml file in the
-outbox folder (SMTP_OUTBOX, outbox/ at the project's root if unset).
+A small SMTP server on 127.0.0.1:2525: STARTTLS with a self-signed certificate for localhost made at
+start and trusted by Mono through cert-sync, AUTH LOGIN or PLAIN as SMTP_USERNAME / SMTP_PASSWORD, and
+every message it accepts stored as one .eml file in outbox/ at the project's root.
 
     /usr/bin/python3 stubs/smtp_server.py              serves until stopped
     /usr/bin/python3 stubs/smtp_server.py COMMAND...   runs COMMAND with SMTP_HOST, SMTP_PORT
@@ -14,8 +13,8 @@ import os, ssl, subprocess, sys, tempfile, threading, uuid
 from aiosmtpd.controller import Controller
 from aiosmtpd.smtp import AuthResult
 
-PORT = int(os.environ.get('SMTP_PORT', '2525'))
-OUTBOX = os.path.abspath(os.environ.get('SMTP_OUTBOX', os.path.join(os.path.dirname(__file__), '..', 'outbox')))
+PORT = 2525
+OUTBOX = os.path.abspath(os.path.join(os.path.dirname(__file__), '..', 'outbox'))
 
 
 class Outbox:
