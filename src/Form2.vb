@@ -22,17 +22,16 @@ Public Class Form2
             message.From = New MailAddress("mittente@posta.example")
             message.To.Add("supporto@domande.example")
             message.Subject = "Domanda di" + TextBox1.Text + " - " + TextBox2.Text
-            message.IsBodyHtml = False
-            message.Body = "<html><body>Domanda di:" + TextBox1.Text + "<br>e-mail:" + TextBox2.Text + "<br>codice cliccatore:" + TextBox3.Text + "<br>messaggio:<br>" + RichTextBox1.Text + "<html><body>"
+            message.IsBodyHtml = True
+            message.Body = "<html><body>Domanda di:" + System.Net.WebUtility.HtmlEncode(TextBox1.Text) + "<br>e-mail:" + System.Net.WebUtility.HtmlEncode(TextBox2.Text) + "<br>codice cliccatore:" + System.Net.WebUtility.HtmlEncode(TextBox3.Text) + "<br>messaggio:<br>" + System.Net.WebUtility.HtmlEncode(RichTextBox1.Text).Replace(vbLf, "<br>") + "</body></html>"
             server.Send(message)
             MsgBox("Grazie oer averci inviato la domanda ti risponderemo il prima possibile.")
+            Me.Close()
 
         Catch ex As Exception
             ' Any failure, from the addresses to the send, lands here and skips the thank-you.
             MsgBox(ex.ToString)
         End Try
-        Dim Primo As New Form2
-        Primo.Close()
 
     End Sub
 

@@ -15,7 +15,7 @@ Public Class Form2Tests
         form.Controls("TextBox1").Text = name
         form.Controls("TextBox2").Text = "anna@mail.example"
         form.Controls("TextBox3").Text = "C-42"
-        form.Controls("RichTextBox1").Text = "Quando aprite?"
+        form.Controls("RichTextBox1").Text = "Quando aprite?" & vbLf & "E se x<y?"
         Return form
     End Function
 
@@ -45,7 +45,8 @@ Public Class Form2Tests
 
         Dim mail = Directory.GetFiles(Outbox).Select(AddressOf File.ReadAllText).Single(Function(m) m.Contains(name))
         StringAssert.Contains("Subject: Domanda di" & name & " - anna@mail.example", mail)
-        StringAssert.Contains("Domanda di:" & name & "<br>e-mail:anna@mail.example<br>codice cliccatore:C-42<br>messaggio:<br>Quando aprite?", mail)
+        StringAssert.Contains("Content-Type: text/html", mail)
+        StringAssert.Contains("Domanda di:" & name & "<br>e-mail:anna@mail.example<br>codice cliccatore:C-42<br>messaggio:<br>Quando aprite?<br>E se x&lt;y?</body></html>", mail)
         form.Close()
     End Sub
 
