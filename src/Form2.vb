@@ -18,7 +18,6 @@ Public Class Form2
             server.EnableSsl = True
             server.Host = If(Environment.GetEnvironmentVariable("SMTP_HOST"), "smtp.gmail.com")
 
-            message = New MailMessage
             message.From = New MailAddress("mittente@posta.example")
             message.To.Add("supporto@domande.example")
             message.Subject = "Domanda di" + TextBox1.Text + " - " + TextBox2.Text
